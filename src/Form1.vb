@@ -1,0 +1,199 @@
+''' <summary>
+''' Single form: one text box holding an address with "[start-end]", and Button2, which writes and
+''' opens the image page.
+''' </summary>
+Public Class Form1
+
+    Public Sub New()
+        MyBase.New()
+
+        '         This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        '         Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Private Sub TextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        f = 1
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        f = 2
+    End Sub
+
+
+    ''' <summary>
+    ''' Only the f = 1 branch builds a page, and f starts at 1.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+
+
+        ' データ保存
+
+        a1 = TimeString.Substring(3, 2)
+        'Timeで時間を返してくるsubstring（３、２）で分部分を抽出
+        a2 = DateString
+        '年月日をString型で取得
+        'a1 = 分 
+        'a2 = 年月日
+
+        ' =============
+        If f = 1 Then
+            '解析テキストのコピー
+            Dim st As String = TextBox1.Text
+            Dim st1 As String = st.Length
+            ' The input must hold "[", "-" and "]" in that order. Otherwise a Substring call gets
+            ' a negative length and throws.
+            Dim st2 As String = st.IndexOf("[")
+            ' "["のポイント
+            Dim st3 As String = st.IndexOf("]")
+            ' "]"のポイント
+            ' "["の開始終了コードと"]"終了コードの取得カウント
+            Dim st5 As String = st.Substring(st2 + 1, st3 - (st2 + 1))
+            Dim st6 As String = st5.IndexOf("-")
+            Dim st8 As String = st5.Length
+            ''-''の場所の取得
+            Dim st9 As String = st5.Substring(0, st6)
+            Dim st10 As String = st5.Substring(st6 + 1, st8 - (st6 + 1))
+            'Value形式Sdtring型で変換実数になる
+            Dim st7 As Integer = st9 - st10
+            ' Implicit conversion turns "01" into 1, and text that is not a number throws.
+            ' Example: "[01-10]" gives st11 = 1 and st12 = 10.
+            Dim st11 As Integer = st9
+            Dim st12 As Integer = st10
+            'integer型で使用
+
+            '***********************************************
+            'htmlタグ
+            Dim title1 As String = "<html><body>"
+
+            '文字型への変換
+            Dim title3 As String = st5.Substring(0, st6).Length
+
+            ' a8 is the zero padding, and title3 is the width of the start text, so "01" gives
+            ' width 2. Only widths 2 to 6 are padded.
+            Dim a8 As String = ""
+            '0 -- <10
+            '1 -- < 100
+            '2 -- < 1000
+            '3 -- < 10000
+            '       4      -- <100000
+            Dim a7 As String
+            ' Both ends are included. A start above the end gives a page with no images.
+            For st11 = st11 To st12
+                If title3 = 6 Then
+                    If (0 <= st11 And st11 <= 9) Then
+                        a8 = "00000"
+                    ElseIf (99 >= st11 And st11 >= 10) Then
+                        a8 = "0000"
+                    ElseIf (999 >= st11 And st11 >= 100) Then
+                        a8 = "000"
+                    ElseIf (9999 >= st11 And st11 >= 1000) Then
+                        a8 = "00"
+                    ElseIf (99999 >= st11 And st11 >= 10000) Then
+                        a8 = "0"
+                    ElseIf st11 < 0 Then
+                        st11 = 0
+                    Else
+                        a8 = ""
+                    End If
+                End If
+                If title3 = 5 Then
+                    If (0 <= st11 And st11 <= 9) Then
+                        a8 = "0000"
+                    ElseIf (99 >= st11 And st11 >= 10) Then
+                        a8 = "000"
+                    ElseIf (999 >= st11 And st11 >= 100) Then
+                        a8 = "00"
+                    ElseIf (9999 >= st11 And st11 >= 1000) Then
+                        a8 = "0"
+                    ElseIf st11 < 0 Then
+                        st11 = 0
+                    Else
+                        a8 = ""
+                    End If
+                End If
+                If title3 = 4 Then
+                    If (0 <= st11 And st11 <= 9) Then
+                        a8 = "000"
+                    ElseIf (99 >= st11 And st11 >= 10) Then
+                        a8 = "00"
+                    ElseIf (999 >= st11 And st11 >= 100) Then
+                        a8 = "0"
+                    ElseIf st11 < 0 Then
+                        st11 = 0
+                    Else
+                        a8 = ""
+                    End If
+                End If
+                If title3 = 3 Then
+                    If (0 <= st11 And st11 <= 9) Then
+                        a8 = "00"
+                    ElseIf (99 >= st11 And st11 >= 10) Then
+                        a8 = "0"
+                    ElseIf (999 >= st11 And st11 >= 100) Then
+                        a8 = ""
+                    ElseIf st11 < 0 Then
+                        st11 = ""
+                    Else
+                        a8 = ""
+                    End If
+                End If
+                If title3 = 2 Then
+                    ' Width 2 example: 7 becomes "07", and 10 stays "10".
+                    If (0 <= st11 And st11 <= 9) Then
+                        a8 = "0"
+                    ElseIf (99 >= st11 And st11 >= 10) Then
+                        a8 = ""
+                    ElseIf (999 >= st11 And st11 >= 100) Then
+                        a8 = ""
+                    ElseIf st11 < 0 Then
+                        st11 = ""
+                    Else
+                        a8 = ""
+                    End If
+                End If
+                '"]"後の文字を連続して取得する
+                a7 = "<img src=" & st.Substring(0, st2) & a8 & st11 & st.Substring(st3 + 1, st1 - st3 - 1) & ">"
+                'imagセグメントの作成　前の部分と数値部分と後の部分の連結
+                title1 = title1 + vbCrLf + a7
+                '連続してセグメントを作成する
+            Next
+            '************************************
+            'htmlタグ
+            title1 = title1 + vbCrLf + "<body><html>"
+            'ファイルの保存
+            a1 = a2 & "_" & a1 & ".html"
+            '我流のファイル名生成　年月日_分分.htmlとし順番にすれば風
+            FileOpen(1, a1, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+            ' OpenMode.Output replaces an existing file, so a second run in the same day and
+            ' minute overwrites the earlier page.
+            PrintLine(1, title1)
+            ' Closing first means the whole file is written before another program opens it.
+            FileClose(1)
+            Try
+                ' Opens the file with the program registered for .html. Any failure only shows a
+                ' message.
+                System.Diagnostics.Process.Start(a1)
+            Catch
+                MsgBox("Windows system NG")
+            End Try
+            '対応するアプリケーションを起動する
+            '********************************************
+        ElseIf f = 2 Then
+        End If
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class
