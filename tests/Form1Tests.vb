@@ -31,6 +31,9 @@ Public Class Form1Tests
         Return File.ReadAllText(page)
     End Function
 
+    ''' <summary>
+    ''' The page as Button2 writes it for pic[...].jpg, one img line per number given.
+    ''' </summary>
     Private Function PageOf(ByVal ParamArray numbers() As String) As String
         Return "<html><body>" & vbCrLf &
             String.Concat(numbers.Select(Function(n) "<img src=http://img.test/a/pic" & n & ".jpg>" & vbCrLf)) &
