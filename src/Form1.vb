@@ -170,7 +170,7 @@ Public Class Form1
             Next
             '************************************
             'htmlタグ
-            title1 = title1 + vbCrLf + "<body><html>"
+            title1 = title1 + vbCrLf + "</body></html>"
             'ファイルの保存
             a1 = a2 & "_" & a1 & ".html"
             '我流のファイル名生成　年月日_分分.htmlとし順番にすれば風

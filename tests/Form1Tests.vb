@@ -37,7 +37,7 @@ Public Class Form1Tests
     Private Function PageOf(ByVal ParamArray numbers() As String) As String
         Return "<html><body>" & vbCrLf &
             String.Concat(numbers.Select(Function(n) "<img src=http://img.test/a/pic" & n & ".jpg>" & vbCrLf)) &
-            "<body><html>" & vbCrLf
+            "</body></html>" & vbCrLf
     End Function
 
     <Fact>
