@@ -50,22 +50,21 @@ Public Class Form1
         If f = 1 Then
             '解析テキストのコピー
             Dim st As String = TextBox1.Text
-            Dim st1 As String = st.Length
+            Dim st1 As Integer = st.Length
             ' The input must hold "[", "-" and "]" in that order. Otherwise a Substring call gets
             ' a negative length and throws.
-            Dim st2 As String = st.IndexOf("[")
+            Dim st2 As Integer = st.IndexOf("[")
             ' "["のポイント
-            Dim st3 As String = st.IndexOf("]")
+            Dim st3 As Integer = st.IndexOf("]")
             ' "]"のポイント
             ' "["の開始終了コードと"]"終了コードの取得カウント
             Dim st5 As String = st.Substring(st2 + 1, st3 - (st2 + 1))
-            Dim st6 As String = st5.IndexOf("-")
-            Dim st8 As String = st5.Length
+            Dim st6 As Integer = st5.IndexOf("-")
+            Dim st8 As Integer = st5.Length
             ''-''の場所の取得
             Dim st9 As String = st5.Substring(0, st6)
             Dim st10 As String = st5.Substring(st6 + 1, st8 - (st6 + 1))
             'Value形式Sdtring型で変換実数になる
-            Dim st7 As Integer = st9 - st10
             ' Implicit conversion turns "01" into 1, and text that is not a number throws.
             ' Example: "[01-10]" gives st11 = 1 and st12 = 10.
             Dim st11 As Integer = st9
@@ -76,8 +75,7 @@ Public Class Form1
             'htmlタグ
             Dim title1 As String = "<html><body>"
 
-            '文字型への変換
-            Dim title3 As String = st5.Substring(0, st6).Length
+            Dim title3 As Integer = st9.Length
 
             ' a8 is the zero padding, and title3 is the width of the start text, so "01" gives
             ' width 2. Only widths 2 to 6 are padded.
