@@ -49,33 +49,33 @@ Public Class Form1
         ' =============
         If f = 1 Then
             '解析テキストのコピー
-            Dim st As String = TextBox1.Text
-            Dim st1 As Integer = st.Length
+            Dim address As String = TextBox1.Text
+            Dim addressLength As Integer = address.Length
             ' The input must hold "[", "-" and "]" in that order. Otherwise a Substring call gets
             ' a negative length and throws.
-            Dim st2 As Integer = st.IndexOf("[")
+            Dim openIndex As Integer = address.IndexOf("[")
             ' "["のポイント
-            Dim st3 As Integer = st.IndexOf("]")
+            Dim closeIndex As Integer = address.IndexOf("]")
             ' "]"のポイント
             ' "["の開始終了コードと"]"終了コードの取得カウント
-            Dim st5 As String = st.Substring(st2 + 1, st3 - (st2 + 1))
-            Dim st6 As Integer = st5.IndexOf("-")
-            Dim st8 As Integer = st5.Length
+            Dim range As String = address.Substring(openIndex + 1, closeIndex - (openIndex + 1))
+            Dim dashIndex As Integer = range.IndexOf("-")
+            Dim rangeLength As Integer = range.Length
             ''-''の場所の取得
-            Dim st9 As String = st5.Substring(0, st6)
-            Dim st10 As String = st5.Substring(st6 + 1, st8 - (st6 + 1))
+            Dim startText As String = range.Substring(0, dashIndex)
+            Dim endText As String = range.Substring(dashIndex + 1, rangeLength - (dashIndex + 1))
             'Value形式Sdtring型で変換実数になる
             ' Implicit conversion turns "01" into 1, and text that is not a number throws.
             ' Example: "[01-10]" gives st11 = 1 and st12 = 10.
-            Dim st11 As Integer = st9
-            Dim st12 As Integer = st10
+            Dim st11 As Integer = startText
+            Dim st12 As Integer = endText
             'integer型で使用
 
             '***********************************************
             'htmlタグ
             Dim title1 As String = "<html><body>"
 
-            Dim title3 As Integer = st9.Length
+            Dim title3 As Integer = startText.Length
 
             ' a8 is the zero padding, and title3 is the width of the start text, so "01" gives
             ' width 2. Only widths 2 to 6 are padded.
@@ -161,7 +161,7 @@ Public Class Form1
                     End If
                 End If
                 '"]"後の文字を連続して取得する
-                a7 = "<img src=" & st.Substring(0, st2) & a8 & st11 & st.Substring(st3 + 1, st1 - st3 - 1) & ">"
+                a7 = "<img src=" & address.Substring(0, openIndex) & a8 & st11 & address.Substring(closeIndex + 1, addressLength - closeIndex - 1) & ">"
                 'imagセグメントの作成　前の部分と数値部分と後の部分の連結
                 title1 = title1 + vbCrLf + a7
                 '連続してセグメントを作成する
