@@ -66,116 +66,116 @@ Public Class Form1
             Dim endText As String = range.Substring(dashIndex + 1, rangeLength - (dashIndex + 1))
             'Value形式Sdtring型で変換実数になる
             ' Implicit conversion turns "01" into 1, and text that is not a number throws.
-            ' Example: "[01-10]" gives st11 = 1 and st12 = 10.
-            Dim st11 As Integer = startText
-            Dim st12 As Integer = endText
+            ' Example: "[01-10]" gives number = 1 and endNumber = 10.
+            Dim number As Integer = startText
+            Dim endNumber As Integer = endText
             'integer型で使用
 
             '***********************************************
             'htmlタグ
-            Dim title1 As String = "<html><body>"
+            Dim page As String = "<html><body>"
 
-            Dim title3 As Integer = startText.Length
+            Dim startWidth As Integer = startText.Length
 
-            ' a8 is the zero padding, and title3 is the width of the start text, so "01" gives
-            ' width 2. Only widths 2 to 6 are padded.
-            Dim a8 As String = ""
+            ' startWidth is the width of the start text, so "01" gives width 2. Only widths 2 to 6
+            ' are padded.
+            Dim padding As String = ""
             '0 -- <10
             '1 -- < 100
             '2 -- < 1000
             '3 -- < 10000
             '       4      -- <100000
-            Dim a7 As String
+            Dim imageTag As String
             ' Both ends are included. A start above the end gives a page with no images.
-            For st11 = st11 To st12
-                If title3 = 6 Then
-                    If (0 <= st11 And st11 <= 9) Then
-                        a8 = "00000"
-                    ElseIf (99 >= st11 And st11 >= 10) Then
-                        a8 = "0000"
-                    ElseIf (999 >= st11 And st11 >= 100) Then
-                        a8 = "000"
-                    ElseIf (9999 >= st11 And st11 >= 1000) Then
-                        a8 = "00"
-                    ElseIf (99999 >= st11 And st11 >= 10000) Then
-                        a8 = "0"
-                    ElseIf st11 < 0 Then
-                        st11 = 0
+            For number = number To endNumber
+                If startWidth = 6 Then
+                    If (0 <= number And number <= 9) Then
+                        padding = "00000"
+                    ElseIf (99 >= number And number >= 10) Then
+                        padding = "0000"
+                    ElseIf (999 >= number And number >= 100) Then
+                        padding = "000"
+                    ElseIf (9999 >= number And number >= 1000) Then
+                        padding = "00"
+                    ElseIf (99999 >= number And number >= 10000) Then
+                        padding = "0"
+                    ElseIf number < 0 Then
+                        number = 0
                     Else
-                        a8 = ""
+                        padding = ""
                     End If
                 End If
-                If title3 = 5 Then
-                    If (0 <= st11 And st11 <= 9) Then
-                        a8 = "0000"
-                    ElseIf (99 >= st11 And st11 >= 10) Then
-                        a8 = "000"
-                    ElseIf (999 >= st11 And st11 >= 100) Then
-                        a8 = "00"
-                    ElseIf (9999 >= st11 And st11 >= 1000) Then
-                        a8 = "0"
-                    ElseIf st11 < 0 Then
-                        st11 = 0
+                If startWidth = 5 Then
+                    If (0 <= number And number <= 9) Then
+                        padding = "0000"
+                    ElseIf (99 >= number And number >= 10) Then
+                        padding = "000"
+                    ElseIf (999 >= number And number >= 100) Then
+                        padding = "00"
+                    ElseIf (9999 >= number And number >= 1000) Then
+                        padding = "0"
+                    ElseIf number < 0 Then
+                        number = 0
                     Else
-                        a8 = ""
+                        padding = ""
                     End If
                 End If
-                If title3 = 4 Then
-                    If (0 <= st11 And st11 <= 9) Then
-                        a8 = "000"
-                    ElseIf (99 >= st11 And st11 >= 10) Then
-                        a8 = "00"
-                    ElseIf (999 >= st11 And st11 >= 100) Then
-                        a8 = "0"
-                    ElseIf st11 < 0 Then
-                        st11 = 0
+                If startWidth = 4 Then
+                    If (0 <= number And number <= 9) Then
+                        padding = "000"
+                    ElseIf (99 >= number And number >= 10) Then
+                        padding = "00"
+                    ElseIf (999 >= number And number >= 100) Then
+                        padding = "0"
+                    ElseIf number < 0 Then
+                        number = 0
                     Else
-                        a8 = ""
+                        padding = ""
                     End If
                 End If
-                If title3 = 3 Then
-                    If (0 <= st11 And st11 <= 9) Then
-                        a8 = "00"
-                    ElseIf (99 >= st11 And st11 >= 10) Then
-                        a8 = "0"
-                    ElseIf (999 >= st11 And st11 >= 100) Then
-                        a8 = ""
-                    ElseIf st11 < 0 Then
-                        st11 = ""
+                If startWidth = 3 Then
+                    If (0 <= number And number <= 9) Then
+                        padding = "00"
+                    ElseIf (99 >= number And number >= 10) Then
+                        padding = "0"
+                    ElseIf (999 >= number And number >= 100) Then
+                        padding = ""
+                    ElseIf number < 0 Then
+                        number = ""
                     Else
-                        a8 = ""
+                        padding = ""
                     End If
                 End If
-                If title3 = 2 Then
+                If startWidth = 2 Then
                     ' Width 2 example: 7 becomes "07", and 10 stays "10".
-                    If (0 <= st11 And st11 <= 9) Then
-                        a8 = "0"
-                    ElseIf (99 >= st11 And st11 >= 10) Then
-                        a8 = ""
-                    ElseIf (999 >= st11 And st11 >= 100) Then
-                        a8 = ""
-                    ElseIf st11 < 0 Then
-                        st11 = ""
+                    If (0 <= number And number <= 9) Then
+                        padding = "0"
+                    ElseIf (99 >= number And number >= 10) Then
+                        padding = ""
+                    ElseIf (999 >= number And number >= 100) Then
+                        padding = ""
+                    ElseIf number < 0 Then
+                        number = ""
                     Else
-                        a8 = ""
+                        padding = ""
                     End If
                 End If
                 '"]"後の文字を連続して取得する
-                a7 = "<img src=" & address.Substring(0, openIndex) & a8 & st11 & address.Substring(closeIndex + 1, addressLength - closeIndex - 1) & ">"
+                imageTag = "<img src=" & address.Substring(0, openIndex) & padding & number & address.Substring(closeIndex + 1, addressLength - closeIndex - 1) & ">"
                 'imagセグメントの作成　前の部分と数値部分と後の部分の連結
-                title1 = title1 + vbCrLf + a7
+                page = page + vbCrLf + imageTag
                 '連続してセグメントを作成する
             Next
             '************************************
             'htmlタグ
-            title1 = title1 + vbCrLf + "</body></html>"
+            page = page + vbCrLf + "</body></html>"
             'ファイルの保存
             a1 = a2 & "_" & a1 & ".html"
             '我流のファイル名生成　年月日_分分.htmlとし順番にすれば風
             FileOpen(1, a1, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
             ' OpenMode.Output replaces an existing file, so a second run in the same day and
             ' minute overwrites the earlier page.
-            PrintLine(1, title1)
+            PrintLine(1, page)
             ' Closing first means the whole file is written before another program opens it.
             FileClose(1)
             Try
