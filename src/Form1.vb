@@ -23,31 +23,31 @@ Public Class Form1
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        f = 1
+        conversionType = 1
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        f = 2
+        conversionType = 2
     End Sub
 
 
     ''' <summary>
-    ''' Only the f = 1 branch builds a page, and f starts at 1.
+    ''' Only the conversionType = 1 branch builds a page, and conversionType starts at 1.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
 
         ' データ保存
 
-        a1 = TimeString.Substring(3, 2)
+        fileName = TimeString.Substring(3, 2)
         'Timeで時間を返してくるsubstring（３、２）で分部分を抽出
-        a2 = DateString
+        dateText = DateString
         '年月日をString型で取得
-        'a1 = 分 
-        'a2 = 年月日
+        'fileName = 分 
+        'dateText = 年月日
 
         ' =============
-        If f = 1 Then
+        If conversionType = 1 Then
             '解析テキストのコピー
             Dim address As String = TextBox1.Text
             Dim addressLength As Integer = address.Length
@@ -170,9 +170,9 @@ Public Class Form1
             'htmlタグ
             page = page + vbCrLf + "</body></html>"
             'ファイルの保存
-            a1 = a2 & "_" & a1 & ".html"
+            fileName = dateText & "_" & fileName & ".html"
             '我流のファイル名生成　年月日_分分.htmlとし順番にすれば風
-            FileOpen(1, a1, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+            FileOpen(1, fileName, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
             ' OpenMode.Output replaces an existing file, so a second run in the same day and
             ' minute overwrites the earlier page.
             PrintLine(1, page)
@@ -181,13 +181,13 @@ Public Class Form1
             Try
                 ' Opens the file with the program registered for .html. Any failure only shows a
                 ' message.
-                System.Diagnostics.Process.Start(a1)
+                System.Diagnostics.Process.Start(fileName)
             Catch
                 MsgBox("Windows system NG")
             End Try
             '対応するアプリケーションを起動する
             '********************************************
-        ElseIf f = 2 Then
+        ElseIf conversionType = 2 Then
         End If
     End Sub
 

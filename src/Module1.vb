@@ -2,8 +2,8 @@ Module Module1
     ''' <summary>
     ''' Holds the minute at first, then the saved file name.
     ''' </summary>
-    Public a1 As String
-    Public a2 As String
+    Public fileName As String
+    Public dateText As String
     ' 変換タイプ
-    Public f As Integer = 1
+    Public conversionType As Integer = 1
 End Module
